@@ -67,7 +67,7 @@ Public Class Form1
         If input.Contains("　") = False Then
             input = input & "　"
         End If
-        For i = 1 To 255
+        For i = 0 To 255
             texts(i) = Nothing
         Next
         Dim darkmin As Integer = 255
