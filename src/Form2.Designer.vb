@@ -44,7 +44,7 @@ Partial Class Form2
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(400, 200)
+        Me.ClientSize = New System.Drawing.Size(560, 140)
         Me.Controls.Add(Me.TextBox1)
         Me.Name = "Form2"
         Me.Text = "使用說明"
