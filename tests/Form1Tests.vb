@@ -41,6 +41,7 @@ Public Class Form1Tests
         End If
     End Sub
 
+    ' A picture whose pixel (x, y) has the gray level gray(x + y).
     Private Shared Function Picture(width As Integer, height As Integer, gray As Func(Of Integer, Integer)) As Bitmap
         Dim bmp As New Bitmap(width, height)
         For y = 0 To height - 1
