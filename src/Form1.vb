@@ -46,6 +46,10 @@ Public Class Form1
         Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, _
         Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently, _
         Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+        atext2.Dispose()
+        atext.Dispose()
+        textg.Dispose()
+        font.Dispose()
         ' The cell is 100x100, so dividing the sum by 10000 gives mean brightness, from 0 (all
         ' black) to 255 (all white).
         Dim textresult As Integer = Math.Floor(value / 10000)
@@ -112,6 +116,9 @@ Public Class Form1
         Dim px, py As Integer
         Dim temp As String
         Dim Rgb As Color
+        ' This run's text, kept apart from the field until the run ends, so that each run, even
+        ' one started again from DoEvents below, begins from an empty string.
+        Dim words As String = ""
         Try
             showimage = New Bitmap(bmppath, True)
             For py = 0 To (showimage.Height) - 1
@@ -119,8 +126,6 @@ Public Class Form1
                     Rgb = showimage.GetPixel(px, py)
                     ' condark yields 0..255, always within texts().
                     temp = texts(condark(Rgb.R, Rgb.G, Rgb.B))
-                    ' words is never cleared here. Button2 restarts the app once a conversion has
-                    ' been made, so each run starts from an empty string.
                     words = words & temp
                 Next
                 words = words & vbCrLf
@@ -133,6 +138,7 @@ Public Class Form1
                 Application.DoEvents()
             Next
             Label1.Text = "OK"
+            Me.words = words
             TextBox1.Text = words
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Result.txt", words, False)
             hasconvert = True
@@ -163,6 +169,7 @@ Public Class Form1
                 ' From here on only the BMP copy is read; the chosen file is not touched again.
                 bmppath = Application.StartupPath & "\tempbmp.bmp"
                 showimage.Save(bmppath, Imaging.ImageFormat.Bmp)
+                showimage.Dispose()
 
                 Dim mybmp As New Bitmap(bmppath, True)
 
@@ -219,6 +226,9 @@ Public Class Form1
 
 
                 Label1.Text = "選取完畢 請按轉換健"
+                ' Both hold the temporary BMP open until disposed, and the next Select saves over it.
+                aclone.Dispose()
+                mybmp.Dispose()
                 aclone = Nothing
                 showimage = Nothing
                 PictureBox1.Load(bmppath)
@@ -238,8 +248,9 @@ Public Class Form1
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim inputvalue As String = InputBox("請輸入最大寬度/高度值(預設為)" & maxlen & vbCrLf & "若調太大速度會十分緩慢!", "更改極限", maxlen)
-        ' Cancelling returns an empty string, which is not numeric, so maxlen stays unchanged.
-        If IsNumeric(inputvalue) Then
+        ' Cancelling returns an empty string, which is not numeric, so maxlen stays unchanged, as it
+        ' does for a size below 1, which no picture can be scaled to.
+        If IsNumeric(inputvalue) AndAlso CInt(inputvalue) > 0 Then
             maxlen = inputvalue
         End If
     End Sub

@@ -117,6 +117,8 @@ Public Class Form1Tests
             Dim darkest = Text(form, "alltextbox").Last()
             SelectPicture(form, Picture(2, 2, Function(g) If(g = 1, 255, 0)))
             Click(form, "Button1", "")
+            ' A second Convert gives the same picture once, not twice.
+            Click(form, "Button1", "")
             Dim expected = darkest & "　" & vbCrLf & "　" & darkest & vbCrLf
             Assert.Equal(expected, Text(form, "TextBox1"))
             Assert.Equal(expected, IO.File.ReadAllText(Application.StartupPath & "\Result.txt"))
@@ -163,7 +165,7 @@ Public Class Form1Tests
             Slide(form, 300)
             Assert.Equal("低<-對比度(3)->高", Text(form, "Label3"))
             Click(form, "Button1", "")
-            Assert.NotEqual(atTwo, Text(form, "TextBox1").Substring(atTwo.Length))
+            Assert.NotEqual(atTwo, Text(form, "TextBox1"))
         End Using
     End Sub
 
