@@ -24,7 +24,7 @@ Public Class Form1
 
         Dim font As New Font("新細明體", 100, FontStyle.Bold, GraphicsUnit.Pixel)
         Dim atext As Bitmap
-        Dim texts As Integer
+        Dim pixeldark As Integer
         Dim cy As Integer
         Dim cx As Integer = 0
         Dim value As Integer
@@ -36,8 +36,8 @@ Public Class Form1
         For cy = 0 To (atext.Height) - 1
             For cx = 0 To (atext.Width) - 1
                 Dim RGB As Color = atext.GetPixel(cx, cy)
-                texts = condark(RGB.R, RGB.G, RGB.B)
-                value = value + texts
+                pixeldark = condark(RGB.R, RGB.G, RGB.B)
+                value = value + pixeldark
             Next
         Next
         Dim atext2 As Bitmap
