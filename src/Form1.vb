@@ -40,13 +40,10 @@ Public Class Form1
                 value = value + pixeldark
             Next
         Next
-        Dim atext2 As Bitmap
-        atext2 = atext.Clone
         My.Computer.FileSystem.DeleteFile(temptextpath, _
         Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, _
         Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently, _
         Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
-        atext2.Dispose()
         atext.Dispose()
         textg.Dispose()
         font.Dispose()
