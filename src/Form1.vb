@@ -126,7 +126,8 @@ Public Class Form1
                     words = words & temp
                 Next
                 words = words & vbCrLf
-                ' Computed before the last row is counted, so it stays below 100 until "OK".
+                ' Computed before this row is counted, then rounded, so a picture of 200 rows or more
+                ' already shows 100 on its last rows, before "OK".
                 percent = (py * 100) / showimage.Height
                 pb1.Value = percent
                 Label1.Text = percent & "%"
